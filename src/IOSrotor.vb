@@ -270,8 +270,8 @@ Public Class IOSrotor
 
                     Me.BackgroundImage = My.Resources.blueB
                     Me.imageA = My.Resources.bluebA
-                    Me.imageB = My.Resources.bluebA
-                    Me.imageC = My.Resources.blueB
+                    Me.imageB = My.Resources.blueB
+                    Me.imageC = My.Resources.blueC
                 Case 3
 
                     Me.BackgroundImage = My.Resources.greenB
