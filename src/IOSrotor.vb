@@ -431,7 +431,7 @@ Public Class IOSrotor
     ''' <summary>
     ''' Clicking any entry takes focus, so the plus and minus keys reach KeyDown.
     ''' </summary>
-    Private Sub lblA_Click(sender As Object, e As EventArgs) Handles picA.Click, picB.Click, lblC.Click, lblA.Click
+    Private Sub lblA_Click(sender As Object, e As EventArgs) Handles picA.Click, picB.Click, picC.Click, lblC.Click, lblA.Click
         Me.Focus()
     End Sub
 #End Region

@@ -192,6 +192,9 @@ Public Class IOSrotorTests
             Assert.True(rotor.Focused)
             Assert.Equal(Color.Black.ToArgb(), Corner(rotor))
             other.Focus()
+            rotor.ClickRow("picC")
+            Assert.True(rotor.Focused)
+            other.Focus()
             Application.DoEvents()
             Assert.NotEqual(Color.Black.ToArgb(), Corner(rotor))
         End Using
