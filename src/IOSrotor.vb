@@ -393,11 +393,10 @@ Public Class IOSrotor
 
     Private Sub tumbler_Resize(sender As System.Object, e As System.EventArgs) Handles MyBase.Resize
         Dim sizeHeight As Integer
-        ' CInt rounds, so a height of 97 gives 32. PanelB is sized before PanelC changes, so it
-        ' uses PanelC's previous height.
+        ' CInt rounds, so a height of 97 gives 32. PanelB takes what PanelA and PanelC leave.
         sizeHeight = CInt(Me.Height / 3)
         Me.PanelA.Height = sizeHeight
-        Me.PanelB.Height = Me.Height - Me.PanelA.Height - Me.PanelC.Height
+        Me.PanelB.Height = Me.Height - Me.PanelA.Height - sizeHeight
         Me.PanelC.Height = sizeHeight
         Me.Invalidate()
     End Sub

@@ -167,10 +167,9 @@ Public Class IOSrotorTests
     <Fact>
     Sub ResizeSplitsTheHeightIntoThreeRows()
         Dim rotor As New TestRotor
-        Dim previousC = rotor.Row("PanelC").Height
         rotor.Height = 150
         Assert.Equal(50, rotor.Row("PanelA").Height)
-        Assert.Equal(150 - 50 - previousC, rotor.Row("PanelB").Height)
+        Assert.Equal(50, rotor.Row("PanelB").Height)
         Assert.Equal(50, rotor.Row("PanelC").Height)
     End Sub
 
