@@ -304,7 +304,7 @@ Public Class IOSrotor
     <DisplayName("Version"), Description("The controls version information"), Category("Info")> _
     Public ReadOnly Property Version
         Get
-            Return My.Application.Info.Version
+            Return GetType(IOSrotor).Assembly.GetName().Version
         End Get
     End Property
 #End Region
