@@ -77,14 +77,14 @@ Public Class IOSrotor
             If value = True Then
                 If Me.ItemType = enuItemType.Picture Then
 
-                    Dim intTemp As Integer = 0
-                    Dim intTemp2 As Integer
+                    Dim intCount As Integer = 0
+                    Dim intIndex As Integer
 
                     ' Counting stops at the first empty slot. With Image(0) to Image(4) filled and
                     ' Image(5) empty, the count is 5, and anything after the gap is ignored.
-                    For intTemp4 = LBound(Me.Image) To UBound(Me.Image)
-                        If Not IsNothing(Me.Image(intTemp4)) Then
-                            intTemp += 1
+                    For intSlot = LBound(Me.Image) To UBound(Me.Image)
+                        If Not IsNothing(Me.Image(intSlot)) Then
+                            intCount += 1
                         Else
                             Exit For
                         End If
@@ -93,12 +93,12 @@ Public Class IOSrotor
 
                     ' At least three items are needed to fill the three visible slots. With fewer,
                     ' Register keeps its previous value, which is Nothing if it was never built.
-                    If intTemp >= 3 Then
+                    If intCount >= 3 Then
                         Me.Register = Nothing
                         Me.Register = New DoubleChainedList(Me.Image(0), Me.Image(1), Me.Image(2))
-                        For intTemp2 = 3 To intTemp - 1
-                            If Not IsNothing(Me.Image(intTemp2)) Then
-                                Register.add(Me.Image(intTemp2))
+                        For intIndex = 3 To intCount - 1
+                            If Not IsNothing(Me.Image(intIndex)) Then
+                                Register.add(Me.Image(intIndex))
                             End If
                         Next
                     End If
@@ -107,24 +107,24 @@ Public Class IOSrotor
 
                 ElseIf Me.ItemType = enuItemType.Text Then
 
-                    Dim intTemp As Integer = 0
-                    Dim intTemp2 As Integer
+                    Dim intCount As Integer = 0
+                    Dim intIndex As Integer
 
-                    For intTemp4 = LBound(ItemText) To UBound(Me.ItemText)
-                        If Me.ItemText(intTemp4) <> "" Then
-                            intTemp += 1
+                    For intSlot = LBound(ItemText) To UBound(Me.ItemText)
+                        If Me.ItemText(intSlot) <> "" Then
+                            intCount += 1
                         Else
                             Exit For
                         End If
                     Next
 
 
-                    If intTemp >= 3 Then
+                    If intCount >= 3 Then
                         Me.Register = Nothing
                         Me.Register = New DoubleChainedList(Me.ItemText(0), Me.ItemText(1), Me.ItemText(2))
-                        For intTemp2 = 3 To intTemp - 1
-                            If Me.ItemText(intTemp2) <> "" Then
-                                Register.add(Me.ItemText(intTemp2))
+                        For intIndex = 3 To intCount - 1
+                            If Me.ItemText(intIndex) <> "" Then
+                                Register.add(Me.ItemText(intIndex))
                             End If
                         Next
                     End If
@@ -407,9 +407,9 @@ Public Class IOSrotor
             If Me.ItemType = enuItemType.Picture Then
                 ' The image is matched by reference, not by content. The first index holding the
                 ' same object wins, and if nothing matches, no event is raised.
-                For intTemp As Integer = 0 To Me.Image.Length - 1
-                    If Me.Image(intTemp) Is Me.picB.Image Then
-                        RaiseEvent SelectorClicked(Me.ImageName(intTemp))
+                For intIndex As Integer = 0 To Me.Image.Length - 1
+                    If Me.Image(intIndex) Is Me.picB.Image Then
+                        RaiseEvent SelectorClicked(Me.ImageName(intIndex))
                         Exit For
                     End If
                 Next
