@@ -35,7 +35,7 @@ Public Class IOSrotor
     Private _ItemType As Integer = 0
     Private _ItemTextAlign As Integer = 1
     Private _Skin As Integer = 0
-    Private _SelectorBorder As Boolean = False
+    Private _SelectorGreen As Boolean = False
     Private _SelectorFont As Font
     Private _SelectorForeColor As Color
     Private _INIReg As Boolean = False
@@ -217,10 +217,10 @@ Public Class IOSrotor
     <DisplayName("Selector Highlighted"), Description("Show/hide transparent green Selector"), Category("Selector")> _
     Public Property SelectorGreen() As Boolean
         Get
-            Return _SelectorBorder
+            Return _SelectorGreen
         End Get
         Set(ByVal value As Boolean)
-            _SelectorBorder = value
+            _SelectorGreen = value
             If value = True Then
                 Me.PanelB.BackgroundImage = My.Resources.SelectorBack
             Else
