@@ -32,9 +32,9 @@ Public Class IOSrotor
 
 #Region "Variables"
 
-    Private _ItemType As Integer = 0
-    Private _ItemTextAlign As Integer = 1
-    Private _Skin As Integer = 0
+    Private _ItemType As enuItemType = enuItemType.Text
+    Private _ItemTextAlign As enuAlignment = enuAlignment.Center
+    Private _Skin As enuSkin = enuSkin.Silver
     Private _SelectorGreen As Boolean = False
     Private _SelectorFont As Font
     Private _SelectorForeColor As Color
@@ -195,17 +195,16 @@ Public Class IOSrotor
             ' dropped.
             If Me.ItemType = enuItemType.Text Then
                 _ItemTextAlign = value
-                ' The case numbers follow the enuAlignment order: 0 Left, 1 Center, 2 Right.
                 Select Case value
-                    Case 1
+                    Case enuAlignment.Center
                         Me.lblB.TextAlign = ContentAlignment.MiddleCenter
                         Me.lblA.TextAlign = ContentAlignment.MiddleCenter
                         Me.lblC.TextAlign = ContentAlignment.MiddleCenter
-                    Case 0
+                    Case enuAlignment.Left
                         Me.lblB.TextAlign = ContentAlignment.MiddleLeft
                         Me.lblA.TextAlign = ContentAlignment.MiddleLeft
                         Me.lblC.TextAlign = ContentAlignment.MiddleLeft
-                    Case 2
+                    Case enuAlignment.Right
                         Me.lblB.TextAlign = ContentAlignment.MiddleRight
                         Me.lblA.TextAlign = ContentAlignment.MiddleRight
                         Me.lblC.TextAlign = ContentAlignment.MiddleRight
@@ -262,35 +261,34 @@ Public Class IOSrotor
             ' settings and saves them.
             My.Settings.Skin = value
             My.Settings.Save()
-            ' The case numbers follow the enuSkin order: 0 Silver, 1 Red, 2 Yellow, 3 Green, 4
-            ' Blue. imageC is shown while scrolling forward, imageA while scrolling backward, and
-            ' imageB at rest.
+            ' imageC is shown while scrolling forward, imageA while scrolling backward, and imageB
+            ' at rest.
             Select Case value
-                Case 4
+                Case enuSkin.Blue
 
                     Me.BackgroundImage = My.Resources.blueB
                     Me.imageA = My.Resources.bluebA
                     Me.imageB = My.Resources.blueB
                     Me.imageC = My.Resources.blueC
-                Case 3
+                Case enuSkin.Green
 
                     Me.BackgroundImage = My.Resources.greenB
                     Me.imageA = My.Resources.greenA
                     Me.imageB = My.Resources.greenB
                     Me.imageC = My.Resources.greenC
-                Case 1
+                Case enuSkin.Red
 
                     Me.BackgroundImage = My.Resources.redB
                     Me.imageA = My.Resources.redA
                     Me.imageB = My.Resources.redB
                     Me.imageC = My.Resources.redC
-                Case 2
+                Case enuSkin.Yellow
 
                     Me.BackgroundImage = My.Resources.yellowB
                     Me.imageA = My.Resources.yellowA
                     Me.imageB = My.Resources.yellowB
                     Me.imageC = My.Resources.yellowC
-                Case 0
+                Case enuSkin.Silver
 
                     Me.BackgroundImage = My.Resources.silverB
                     Me.imageA = My.Resources.silverA
